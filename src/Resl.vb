@@ -79,6 +79,7 @@ Public Class Resl
                                              & IIf(ee(6) = 0, "", IIf(ee(6) > 0, "˄", "˅")) & Math.Abs(ee(6)) & "% - " _
                                              & IIf(ei(6) = 0, "", IIf(ei(6) > 0, "˄", "˅")) & Math.Abs(ei(6)) & "%") _
                                        , "نمودار"})
+                DataGridView1.Rows(DataGridView1.Rows.Count - 1).Tag = days
 
                 Dim pc As New PersianCalendar
                 Dim i = 0
@@ -172,9 +173,8 @@ Public Class Resl
                 End If
             Next
             sb = r.Bottom + DataGridView1.ColumnHeadersHeight
-            ' Inclusive bound: draws rows startRow through startRow + rows, one more than the
-            ' count stored in BeginPrint.
-            For y As Integer = pages(i).startRow To pages(i).startRow + pages(i).rows
+            ' Draws the rows counted in BeginPrint: startRow through startRow + rows - 1.
+            For y As Integer = pages(i).startRow To pages(i).startRow + pages(i).rows - 1
                 st = 50
                 For x As Integer = pages(i).startCol + pages(i).columns - 2 To pages(i).startCol Step -1
                     If x = 0 Then
@@ -278,7 +278,7 @@ Public Class Resl
         curPage = 0
         Dim rowsThisPage = 0
         Dim rowHeights = DataGridView1.ColumnHeadersHeight
-        For row As Integer = 0 To DataGridView1.Rows.Count - 2
+        For row As Integer = 0 To DataGridView1.Rows.Count - 1
             If (rowHeights + DataGridView1.Rows(row).Height) < pageWidth Then
                 rowHeights += DataGridView1.Rows(row).Height
                 rowsThisPage += 1
@@ -313,7 +313,7 @@ Public Class Resl
             End If
 
             ' Gives the final band its row count, which the loop never writes otherwise.
-            If row = DataGridView1.Rows.Count - 2 Then
+            If row = DataGridView1.Rows.Count - 1 Then
                 For pg As Integer = 0 To maxPagesWide - 1
                     If pages(curPage + pg).rows = 0 Then
                         pages(curPage + pg) = New pageDetails With {
