@@ -35,14 +35,16 @@ Public Class Chart
             Using pen As New Pen(colors(c), 2)
                 e.Graphics.DrawLines(pen, points(c))
             End Using
-            e.Graphics.FillRectangle(New SolidBrush(colors(c)), area.Left + c * 100, 15, 10, 10)
-            e.Graphics.DrawString(names(c), Font, Brushes.Black, area.Left + c * 100 + 14, 13)
         Next
         ' Markers last, so no line covers a value's point.
         For c = 0 To 2
-            For Each pt In points(c)
-                e.Graphics.FillEllipse(New SolidBrush(colors(c)), pt.X - 3, pt.Y - 3, 7, 7)
-            Next
+            Using brush As New SolidBrush(colors(c))
+                For Each pt In points(c)
+                    e.Graphics.FillEllipse(brush, pt.X - 3, pt.Y - 3, 7, 7)
+                Next
+                e.Graphics.FillRectangle(brush, area.Left + c * 100, 15, 10, 10)
+            End Using
+            e.Graphics.DrawString(names(c), Font, Brushes.Black, area.Left + c * 100 + 14, 13)
         Next
     End Sub
 End Class

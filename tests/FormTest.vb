@@ -32,7 +32,6 @@ Public MustInherit Class FormTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         closer.Dispose()
-        MyProject.Forms.Form1 = Nothing
     End Sub
 
     Private Shared Function MessageBoxes() As List(Of Form)
