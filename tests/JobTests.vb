@@ -16,6 +16,10 @@ Public Class JobTests
             End Function))
     End Function
 
+    Private Shared Function Names(resl As Resl) As IEnumerable(Of Object)
+        Return resl.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(row) row.Cells(0).Value)
+    End Function
+
     <Fact>
     Public Sub TableShowsEachPersonsPercentagesForTheWeek()
         AddPerson("Ali", 9000)
@@ -37,7 +41,7 @@ Public Class JobTests
 
         AddPerson("Reza", 5000)
         OpenResl()
-        Assert.Equal({"Ali", "Sara", "Reza"}, resl.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(row) row.Cells(0).Value))
+        Assert.Equal({"Ali", "Sara", "Reza"}, Names(resl))
         Assert.Equal(Cell(resl, 5000, 6), resl.DataGridView1(7, 2).Value)
     End Sub
 
@@ -49,7 +53,7 @@ Public Class JobTests
         Dim resl = OpenResl()
 
         Assert.Equal({"Date is out of range!"}, Messages)
-        Assert.Equal({"Ali"}, resl.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(row) row.Cells(0).Value))
+        Assert.Equal({"Ali"}, Names(resl))
     End Sub
 
     <Fact>
@@ -59,7 +63,7 @@ Public Class JobTests
         Dim resl = OpenResl()
 
         Assert.Equal({"!نرم‌افزار به دليل نادرستي اطلاعات قادر به محاسبه نيست"}, Messages)
-        Assert.Equal({"Sara"}, resl.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(row) row.Cells(0).Value))
+        Assert.Equal({"Sara"}, Names(resl))
     End Sub
 
     <Fact>
@@ -77,11 +81,12 @@ Public Class JobTests
         AddPerson("Sara", 12345)
         AddPerson("Reza", 5000)
         Dim list = MyProject.Forms.Form1.CheckedListBox1
+        Dim sara = list.Items(1)
         list.SetItemChecked(0, True)
         list.SetItemChecked(2, True)
         MyProject.Forms.Form1.Button2.PerformClick()
 
-        Assert.Equal({"Sara (" & list.Items(0).ToString().Split("("c)(1)}, list.Items.Cast(Of String))
+        Assert.Equal({sara}, list.Items.Cast(Of Object))
     End Sub
 
     <Fact>
