@@ -38,7 +38,7 @@ Public Class Resl
                 Dim yr = Trim(Mid(dtm, 1, 4))
                 Dim mnt = Trim(Mid(dtm, 6, 2))
                 Dim dy = Trim(Mid(dtm, 9, 2))
-                If CInt(yr) < 1300 Or CInt(yr) > 1500 Or CInt(mnt) < 1 Or CInt(mnt) > 12 Or CInt(dy) < 1 Or CInt(dy) > 31 Then
+                If Val(yr) < 1300 Or Val(yr) > 1500 Or Val(mnt) < 1 Or Val(mnt) > 12 Or Val(dy) < 1 OrElse Val(dy) > New PersianCalendar().GetDaysInMonth(CInt(yr), CInt(mnt)) Then
                     MsgBox("Date is out of range!")
                     ' Leaves the whole load, so people after the bad entry get no row, while
                     ' earlier rows stay.
@@ -155,18 +155,18 @@ Public Class Resl
             rect = New Rectangle(st, sb, haf, DataGridView1.ColumnHeadersHeight)
             sb = r.Bottom
             ' Walks columns from high to low index while x grows, so the name column lands
-            ' rightmost, as in the right-to-left grid. The -2 drops the page's last column: with
-            ' all 9 columns on one page it draws 0 to 7 and skips ChartButtonColumn.
-            For col As Integer = pages(i).startCol + pages(i).columns - 2 To pages(i).startCol Step -1
+            ' rightmost, as in the right-to-left grid. ChartButtonColumn, the grid's last column, is
+            ' never drawn.
+            For col As Integer = Math.Min(pages(i).startCol + pages(i).columns - 1, DataGridView1.Columns.Count - 2) To pages(i).startCol Step -1
                 If col = 0 Then
                     rect = New Rectangle(st, sb, wdt, DataGridView1.ColumnHeadersHeight)
-                    e.Graphics.FillRectangle(New SolidBrush(SystemColors.ControlLight), rect)
+                    e.Graphics.FillRectangle(SystemBrushes.ControlLight, rect)
                     e.Graphics.DrawRectangle(Pens.Black, rect)
                     e.Graphics.DrawString(DataGridView1.Columns(col).HeaderCell.Value.ToString(), fnt, Brushes.Black, rect, fmt)
                     st += wdt
                 Else
                     rect = New Rectangle(st, sb, haf, DataGridView1.ColumnHeadersHeight)
-                    e.Graphics.FillRectangle(New SolidBrush(SystemColors.ControlLight), rect)
+                    e.Graphics.FillRectangle(SystemBrushes.ControlLight, rect)
                     e.Graphics.DrawRectangle(Pens.Black, rect)
                     e.Graphics.DrawString(DataGridView1.Columns(col).HeaderCell.Value.ToString(), fnt, Brushes.Black, rect, fmt)
                     st += haf
@@ -176,7 +176,7 @@ Public Class Resl
             ' Draws the rows counted in BeginPrint: startRow through startRow + rows - 1.
             For y As Integer = pages(i).startRow To pages(i).startRow + pages(i).rows - 1
                 st = 50
-                For x As Integer = pages(i).startCol + pages(i).columns - 2 To pages(i).startCol Step -1
+                For x As Integer = Math.Min(pages(i).startCol + pages(i).columns - 1, DataGridView1.Columns.Count - 2) To pages(i).startCol Step -1
                     If x = 0 Then
                         rect = New Rectangle(st, sb, wdt, DataGridView1.Rows(y).Height)
                         e.Graphics.DrawRectangle(Pens.Black, rect)
@@ -194,11 +194,15 @@ Public Class Resl
             If i <> pages.Count - 1 Then
                 j = i + 1
                 e.HasMorePages = True
+                fnt.Dispose()
+                fmt.Dispose()
                 Return
             Else
                 j = 0
             End If
         Next
+        fnt.Dispose()
+        fmt.Dispose()
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -234,7 +238,7 @@ Public Class Resl
         ' In landscape the code uses PrintableArea.Height as the across limit for columns and
         ' Width as the down limit for rows.
         Dim pageHeight = CInt(PrintDocument1.DefaultPageSettings.PrintableArea.Height) - 40
-        Dim pageWidth = CInt(PrintDocument1.DefaultPageSettings.PrintableArea.Width) - 80 + Label1.Height
+        Dim pageWidth = CInt(PrintDocument1.DefaultPageSettings.PrintableArea.Width) - 80 - Label1.Height
         Dim curPage = 0
 
         pages.Add(curPage, New pageDetails)

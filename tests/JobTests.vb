@@ -45,10 +45,13 @@ Public Class JobTests
         Assert.Equal(Cell(resl, 5000, 6), resl.DataGridView1(7, 2).Value)
     End Sub
 
-    <Fact>
-    Public Sub YearOutOfRangeStopsTheTable()
+    <Theory>
+    <InlineData("1299/05/12")>
+    <InlineData("1400/07/31")>
+    <InlineData("")>
+    Public Sub DateOutOfRangeStopsTheTable(birthDate As String)
         AddPerson("Ali", 9000)
-        AddPerson("Old", "1299/05/12")
+        AddPerson("Old", birthDate)
         AddPerson("Sara", 12345)
         Dim resl = OpenResl()
 
