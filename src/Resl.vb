@@ -47,9 +47,7 @@ Public Class Resl
                 ' The Persian year, month and day become an ordinary Date, so DateDiff counts real
                 ' days since birth.
                 Dim myPersianDate As New Date(CInt(yr), CInt(mnt), CInt(dy), New PersianCalendar)
-                Dim mydate As New Date
-                mydate = myPersianDate
-                Dim days = DateDiff(DateInterval.Day, mydate, Now)
+                Dim days = DateDiff(DateInterval.Day, myPersianDate, Now)
 
                 ' days is 0 for someone born today and negative for a future date.
                 ' CalculatePercent turns both into 0%.
@@ -96,13 +94,12 @@ Public Class Resl
     End Sub
 
     Public Sub CountPrcnt(ByVal mds As Integer)
-        Dim mds1 = mds
         Dim i = 0
         Do While i <= 6
             ' Offset i is the value for today + i, feeding columns 1 to 7.
-            ep(i) = CInt(Math.Round(CalculatePercent(mds1 + i, 23)))
-            ee(i) = CInt(Math.Round(CalculatePercent(mds1 + i, 28)))
-            ei(i) = CInt(Math.Round(CalculatePercent(mds1 + i, 33)))
+            ep(i) = CInt(Math.Round(CalculatePercent(mds + i, 23)))
+            ee(i) = CInt(Math.Round(CalculatePercent(mds + i, 28)))
+            ei(i) = CInt(Math.Round(CalculatePercent(mds + i, 33)))
             i += 1
         Loop
     End Sub
