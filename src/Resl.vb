@@ -137,56 +137,56 @@ Public Class Resl
         fmt.Alignment = StringAlignment.Center
         fmt.LineAlignment = StringAlignment.Center
         Dim fnt As New Font("Tahoma", 7)
-        Dim wdt = 150
+        Dim nameWidth = 150
         ' The name column is 150 wide and the seven day columns share the rest after the 50 left
         ' margin. Example: a 1100 wide printable area gives (1100 - 200) \ 7 = 128.
-        Dim haf = (CInt(PrintDocument1.DefaultPageSettings.PrintableArea.Height) - wdt - 50) \ 7
+        Dim dayWidth = (CInt(PrintDocument1.DefaultPageSettings.PrintableArea.Height) - nameWidth - 50) \ 7
         e.Graphics.DrawString(Label1.Text, fnt, Brushes.Black, r, fmt)
-        Dim st = 50
-        Dim sb = 80
+        Dim cellLeft = 50
+        Dim cellTop = 80
         ' Static keeps the next page key between PrintPage calls. Each call draws one page, and it
         ' is reset to 0 after the last page so the next preview or print starts over.
         Static j As Integer = 0
         For i As Integer = j To pages.Count - 1
             Dim rect As Rectangle
-            rect = New Rectangle(st, sb, haf, DataGridView1.ColumnHeadersHeight)
-            sb = r.Bottom
+            rect = New Rectangle(cellLeft, cellTop, dayWidth, DataGridView1.ColumnHeadersHeight)
+            cellTop = r.Bottom
             ' Walks columns from high to low index while x grows, so the name column lands
             ' rightmost, as in the right-to-left grid. ChartButtonColumn, the grid's last column, is
             ' never drawn.
             For col As Integer = Math.Min(pages(i).startCol + pages(i).columns - 1, DataGridView1.Columns.Count - 2) To pages(i).startCol Step -1
                 If col = 0 Then
-                    rect = New Rectangle(st, sb, wdt, DataGridView1.ColumnHeadersHeight)
+                    rect = New Rectangle(cellLeft, cellTop, nameWidth, DataGridView1.ColumnHeadersHeight)
                     e.Graphics.FillRectangle(SystemBrushes.ControlLight, rect)
                     e.Graphics.DrawRectangle(Pens.Black, rect)
                     e.Graphics.DrawString(DataGridView1.Columns(col).HeaderCell.Value.ToString(), fnt, Brushes.Black, rect, fmt)
-                    st += wdt
+                    cellLeft += nameWidth
                 Else
-                    rect = New Rectangle(st, sb, haf, DataGridView1.ColumnHeadersHeight)
+                    rect = New Rectangle(cellLeft, cellTop, dayWidth, DataGridView1.ColumnHeadersHeight)
                     e.Graphics.FillRectangle(SystemBrushes.ControlLight, rect)
                     e.Graphics.DrawRectangle(Pens.Black, rect)
                     e.Graphics.DrawString(DataGridView1.Columns(col).HeaderCell.Value.ToString(), fnt, Brushes.Black, rect, fmt)
-                    st += haf
+                    cellLeft += dayWidth
                 End If
             Next
-            sb = r.Bottom + DataGridView1.ColumnHeadersHeight
+            cellTop = r.Bottom + DataGridView1.ColumnHeadersHeight
             ' Draws the rows counted in BeginPrint: startRow through startRow + rows - 1.
             For y As Integer = pages(i).startRow To pages(i).startRow + pages(i).rows - 1
-                st = 50
+                cellLeft = 50
                 For x As Integer = Math.Min(pages(i).startCol + pages(i).columns - 1, DataGridView1.Columns.Count - 2) To pages(i).startCol Step -1
                     If x = 0 Then
-                        rect = New Rectangle(st, sb, wdt, DataGridView1.Rows(y).Height)
+                        rect = New Rectangle(cellLeft, cellTop, nameWidth, DataGridView1.Rows(y).Height)
                         e.Graphics.DrawRectangle(Pens.Black, rect)
                         e.Graphics.DrawString(DataGridView1(x, y).Value.ToString(), fnt, Brushes.Black, rect, fmt)
-                        st += wdt
+                        cellLeft += nameWidth
                     Else
-                        rect = New Rectangle(st, sb, haf, DataGridView1.Rows(y).Height)
+                        rect = New Rectangle(cellLeft, cellTop, dayWidth, DataGridView1.Rows(y).Height)
                         e.Graphics.DrawRectangle(Pens.Black, rect)
                         e.Graphics.DrawString(DataGridView1(x, y).Value.ToString(), fnt, Brushes.Black, rect, fmt)
-                        st += haf
+                        cellLeft += dayWidth
                     End If
                 Next
-                sb += DataGridView1.Rows(y).Height
+                cellTop += DataGridView1.Rows(y).Height
             Next
             If i <> pages.Count - 1 Then
                 j = i + 1
